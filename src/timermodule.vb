@@ -1,5 +1,7 @@
 Module timermodule
     Public uid As Integer
+    ' The timer's callback is kept here so that it is not collected while the clock runs.
+    Dim TimeProcKeeper As Form1.TimeProcCallback
     Public Function StartTime()
         Form1.CleanLatest_labclick.Enabled = False
 
@@ -7,7 +9,8 @@ Module timermodule
         ' elapsed time.
         If Form1.TimeState = 0 Then Form1.DateT = "1970-1-1 00:00:00"
         ' The returned id is kept so PauseTime can kill this timer.
-        uid = Form1.timeSetEvent(10, 8, AddressOf Form1.TimeProc, 1, 1)
+        TimeProcKeeper = AddressOf Form1.TimeProc
+        uid = Form1.timeSetEvent(10, 8, TimeProcKeeper, 1, 1)
         Form1.TimeState = 1
         Form1.DontRecordNow_labclick.Enabled = False
         Return 0

@@ -83,9 +83,10 @@ Module chengji
         ' zeroed placeholder. This needs at least one recorded time.
         ReDim Preserve NowMark(NowMark.Length() - 3)
         ReDim Preserve NowMark(NowMark.Length())
-        ' This clears the panel label that showed the removed time.
+        ' This clears the panel label that showed the removed time, and steps back to the label
+        ' before it, so the next time goes into the cleared one.
         CleanPanelLabMark(OneTo12MarkTimes)
-        RecordPanelLabMark()
+        OneTo12MarkTimes = (OneTo12MarkTimes + 18) Mod 20 + 1
         Form1.DateT = "1970-1-1 00:00:00"
         Form1.DateT = Form1.DateT.AddMilliseconds(GenFastest)
         Form1.fastest_labshow.Text = Form1.DateT.ToString("mm:ss:ff")

@@ -96,6 +96,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub RemoveLatestPastTwentyKeepsTheOtherRecentTimes()
+        Open()
+        For n = 1 To 22 : chengji.RecordMark(n * 1000) : Next
+        Raise(f.CleanLatest_labclick, "OnClick", EventArgs.Empty)
+        Assert.Equal("00:00:00", f.marklab2.Text)
+        Assert.Equal("00:03:00", f.marklab3.Text)
+        chengji.RecordMark(30000)
+        Assert.Equal("00:30:00", f.marklab2.Text)
+    End Sub
+
+    <Fact>
     Public Sub SpaceTimesAndEnterRecordsTheSolve()
         Open()
         Dim scramble = f.daluanformula_labshow.Text

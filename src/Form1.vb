@@ -18,6 +18,11 @@ Public Class Form1
         daluanformula_labshow.Text = daluanformula.ReturnFormula
     End Sub
 
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        ' A running clock is stopped, so that its callback no longer reaches the closed window.
+        If TimeState = 1 Then timeKillEvent(uid)
+    End Sub
+
     Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Space Then
             If TimeState = 1 Then PauseTime() Else StartTime()

@@ -143,6 +143,16 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheWindowStopsARunningClock()
+        Open()
+        Press(Keys.Space) : Run(50)
+        f.Close()
+        Dim stopped = f.DateT
+        Run(50)
+        Assert.Equal(stopped, f.DateT)
+    End Sub
+
+    <Fact>
     Public Sub DontRecordNowDropsThePausedAttempt()
         Open()
         chengji.RecordMark(12000)

@@ -20,7 +20,7 @@ Public Class Form1
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' A running clock is stopped, so that its callback no longer reaches the closed window.
-        If TimeState = 1 Then timeKillEvent(uid)
+        If TimeState = 1 Then PauseTime()
     End Sub
 
     Private Sub Form1_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown

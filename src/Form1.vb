@@ -32,7 +32,7 @@ Public Class Form1
     End Sub
 
     Private Sub CleanLatest_labclick_Click(sender As Object, e As EventArgs) Handles CleanLatest_labclick.Click
-        chengji.CleanLastest()
+        chengji.CleanLatest()
     End Sub
 
     Private Sub DontRecordNow_labclick_Click(sender As Object, e As EventArgs) Handles DontRecordNow_labclick.Click

@@ -78,7 +78,7 @@ Module chengji
         End While
         Return Fastest
     End Function
-    Public Function CleanLastest()
+    Public Function CleanLatest()
         ' Shrinking by two drops the last time and the placeholder, and growing by one restores a
         ' zeroed placeholder. This needs at least one recorded time.
         ReDim Preserve NowMark(NowMark.Length() - 3)

@@ -6,7 +6,7 @@ Public Class Form1Tests
 
     Private Sub Open()
         ' chengji's times are shared by all tests: each starts with none.
-        While chengji.GetLatestMark() > 0 : chengji.CleanLastest() : End While
+        While chengji.GetLatestMark() > 0 : chengji.CleanLatest() : End While
         Global.稻草魔方计时器.My.MyProject.Forms.Form1 = Nothing
         f = Global.稻草魔方计时器.My.MyProject.Forms.Form1
         f.Show()

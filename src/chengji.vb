@@ -7,7 +7,7 @@ Module chengji
     Private Fastest As Integer = 0
     Private FastestCache(0) As Integer
     Private SlowestCache(0) As Integer
-    Private OneTo12MarkTimes As Integer = 1
+    Private OneTo20MarkTimes As Integer = 1
     Public Function RecordMark(a As Integer)
         ' The time goes into the placeholder slot, and the array then grows by one zeroed slot, so
         ' afterwards GetLatestMark equals the attempt count.
@@ -85,8 +85,8 @@ Module chengji
         ReDim Preserve NowMark(NowMark.Length())
         ' This clears the panel label that showed the removed time, and steps back to the label
         ' before it, so the next time goes into the cleared one.
-        CleanPanelLabMark(OneTo12MarkTimes)
-        OneTo12MarkTimes = (OneTo12MarkTimes + 18) Mod 20 + 1
+        CleanPanelLabMark(OneTo20MarkTimes)
+        OneTo20MarkTimes = (OneTo20MarkTimes + 18) Mod 20 + 1
         Form1.DateT = "1970-1-1 00:00:00"
         Form1.DateT = Form1.DateT.AddMilliseconds(GenFastest)
         Form1.fastest_labshow.Text = Form1.DateT.ToString("mm:ss:ff")
@@ -107,11 +107,11 @@ Module chengji
         ' The first 20 times fill labels 1 to 20 in order. After that the target label cycles 1 to
         ' 20, overwriting the oldest shown time.
         If GetLatestMark() <= 20 Then
-            OneTo12MarkTimes = GetLatestMark()
-        ElseIf OneTo12MarkTimes <> 20 Then
-            OneTo12MarkTimes = OneTo12MarkTimes + 1
+            OneTo20MarkTimes = GetLatestMark()
+        ElseIf OneTo20MarkTimes <> 20 Then
+            OneTo20MarkTimes = OneTo20MarkTimes + 1
         Else
-            OneTo12MarkTimes = 1
+            OneTo20MarkTimes = 1
         End If
         Dim ts As Integer
         ' With no records there is no newest time, so the label shows zero.
@@ -120,26 +120,26 @@ Module chengji
         Else
             ts = NowMark(GetLatestMark() - 1)
         End If
-        If OneTo12MarkTimes = 1 Then : Form1.marklab1.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 2 Then : Form1.marklab2.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 3 Then : Form1.marklab3.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 4 Then : Form1.marklab4.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 5 Then : Form1.marklab5.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 6 Then : Form1.marklab6.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 7 Then : Form1.marklab7.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 8 Then : Form1.marklab8.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 9 Then : Form1.marklab9.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 10 Then : Form1.marklab10.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 11 Then : Form1.marklab11.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 12 Then : Form1.marklab12.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 13 Then : Form1.marklab13.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 14 Then : Form1.marklab14.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 15 Then : Form1.marklab15.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 16 Then : Form1.marklab16.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 17 Then : Form1.marklab17.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 18 Then : Form1.marklab18.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 19 Then : Form1.marklab19.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
-        If OneTo12MarkTimes = 20 Then : Form1.marklab20.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 1 Then : Form1.marklab1.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 2 Then : Form1.marklab2.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 3 Then : Form1.marklab3.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 4 Then : Form1.marklab4.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 5 Then : Form1.marklab5.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 6 Then : Form1.marklab6.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 7 Then : Form1.marklab7.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 8 Then : Form1.marklab8.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 9 Then : Form1.marklab9.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 10 Then : Form1.marklab10.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 11 Then : Form1.marklab11.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 12 Then : Form1.marklab12.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 13 Then : Form1.marklab13.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 14 Then : Form1.marklab14.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 15 Then : Form1.marklab15.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 16 Then : Form1.marklab16.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 17 Then : Form1.marklab17.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 18 Then : Form1.marklab18.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 19 Then : Form1.marklab19.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
+        If OneTo20MarkTimes = 20 Then : Form1.marklab20.Text = RecordPanelLabMark_ChangeFormat(ts) : End If
         Return 0
     End Function
     Public Function RecordPanelLabMark_ChangeFormat(a As Integer)

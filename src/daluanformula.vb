@@ -16,7 +16,7 @@ Module daluanformula
         If TypeFormula = 4 Then
             Return Gen180()
         ElseIf TypeFormula = 2 Or TypeFormula = 3 Then
-            Return (GenF90())
+            Return GenF90()
         Else
             Return Gen90()
         End If

@@ -23,7 +23,7 @@ Module timermodule
     End Function
     Public Function StopTime()
         ' Example: 1:23.456 records 83456 ms; hours are not counted.
-        chengji.RecordMark((Form1.DateT.Minute) * 60000 + (Form1.DateT.Second) * 1000 + (Form1.DateT.Millisecond))
+        chengji.RecordMark(Form1.DateT.Minute * 60000 + Form1.DateT.Second * 1000 + Form1.DateT.Millisecond)
         Form1.timeshowlabel.Text = "00:00:00"
         Form1.TimeState = 0
         Form1.avg_labshow.Text = chengji.GenNowMarkAverage
